@@ -119,8 +119,8 @@ Public Class CPopupDisplay
     End Function
 
     ''' <summary>
-    ''' Data lines are kept only after an "@" line whose date is newer than the last one seen. The
-    ''' dialog appears only if at least one row was read.
+    ''' Data lines are kept only after an "@" line whose date is newer than the last one seen, or
+    ''' after an "Errors" count above 0. The dialog appears only if at least one row was read.
     ''' </summary>
     Private Sub ShowPopupForm()
         Dim FP As New FPopup
@@ -168,7 +168,7 @@ Public Class CPopupDisplay
                             FP.StatusStrip1.BackColor = Color.LightCoral
                             bGotErrors = True
                         End If
-                    ElseIf (bGotNewQuakes) Then
+                    ElseIf (bGotNewQuakes Or bGotErrors) Then
                         'need to suck in lines between <==> markers then build a data array containing the info
                         'the <==> characters toggle capturing of the data lines on and off.
                         If (strLine = "<==>") Then
@@ -203,6 +203,7 @@ Public Class CPopupDisplay
                 m_bInErrorState = True
                 ' Rows added before the failure stay unshown.
                 bGotNewQuakes = False           ' set this false so we won't show the dialog box.
+                bGotErrors = False
             Finally
                 If Not sr Is Nothing Then sr.Close()
             End Try

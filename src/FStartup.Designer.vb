@@ -61,7 +61,7 @@ Partial Class FStartup
         'PictureBox1
         '
         Me.PictureBox1.BackColor = System.Drawing.Color.Transparent
-        Me.PictureBox1.BackgroundImage = My.Resources.Resources.DORVENORLogo
+        Me.PictureBox1.BackgroundImage = My.Resources.Resources.QVSLogo
         Me.PictureBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.PictureBox1.Location = New System.Drawing.Point(12, 53)
         Me.PictureBox1.Name = "PictureBox1"
@@ -95,7 +95,7 @@ Partial Class FStartup
         'PictureBox2
         '
         Me.PictureBox2.BackColor = System.Drawing.Color.Transparent
-        Me.PictureBox2.BackgroundImage = My.Resources.Resources.DORVENORAlertToolsText
+        Me.PictureBox2.BackgroundImage = My.Resources.Resources.QVSAlertToolsText
         Me.PictureBox2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.PictureBox2.Location = New System.Drawing.Point(95, 39)
         Me.PictureBox2.Name = "PictureBox2"

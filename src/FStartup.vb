@@ -76,6 +76,7 @@ Public Class FStartup
     End Sub
 
     Private Sub CloseAlerts(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnuExit.Click
+        trayAlerts.Visible = False
         Me.Close()
     End Sub
 
@@ -223,7 +224,7 @@ Public Class FStartup
             End Try
 
             If bDone Then
-                popupform.BrirenixControlBox1.Caption = "Last Import Details"
+                popupform.DasControlBox1.Caption = "Last Import Details"
                 popupform.sslblMagMag.Text = maxmag.ToString("0.000")
                 popupform.FullDisplayMode = True
                 popupform.StartPosition = FormStartPosition.CenterScreen

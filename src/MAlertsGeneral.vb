@@ -18,6 +18,16 @@ Module MAlertsGeneral
         keyAlert = 1
     End Enum
 
+    ' The popup positions in the order FPopup reads PopupPosition.
+    Friend Enum PopupPositions
+        BR = 0
+        BM = 1
+        BL = 2
+        TR = 3
+        TM = 4
+        TL = 5
+    End Enum
+
     Friend Sub InitialiseEventsHandler()
 
         classEventLog.InitialiseEventLog("QVSAlerts")
