@@ -20,7 +20,7 @@ Friend Class ProgramStart
     ''' <summary>
     ''' Starts the main form, hands it to act, and disposes it after.
     ''' </summary>
-    Friend Shared Sub Run(ByVal act As Action(Of FStartup))
+    Friend Shared Sub WithMainForm(ByVal act As Action(Of FStartup))
         Dim frm As FStartup = Launch()
         Try
             act(frm)

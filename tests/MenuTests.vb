@@ -5,77 +5,77 @@ Public Class MenuTests
     <Fact>
     Public Sub APositionIsCheckedAloneAndTheNextPopupStartsThere()
         Fresh()
-        ProgramStart.Run(Sub(frm)
-                             frm.cmnuPosTR.PerformClick()
-                             frm.cmnuPosBL.PerformClick()
-                             Assert.Equal({False, False, True, False, False, False},
-                                          {frm.cmnuPosBR.Checked, frm.cmnuPosBM.Checked, frm.cmnuPosBL.Checked, frm.cmnuPosTR.Checked, frm.cmnuPosTM.Checked, frm.cmnuPosTL.Checked})
-                             Assert.Equal(2, Settings.PopupPosition)
-                             Using popup As New FPopup
-                                 Dim rct As Rectangle = Screen.GetWorkingArea(Rectangle.Empty)
-                                 Assert.Equal(New Point(rct.Left, rct.Bottom), popup.Location)
-                             End Using
-                         End Sub)
+        ProgramStart.WithMainForm(Sub(frm)
+                                      frm.cmnuPosTR.PerformClick()
+                                      frm.cmnuPosBL.PerformClick()
+                                      Assert.Equal({False, False, True, False, False, False},
+                                                   {frm.cmnuPosBR.Checked, frm.cmnuPosBM.Checked, frm.cmnuPosBL.Checked, frm.cmnuPosTR.Checked, frm.cmnuPosTM.Checked, frm.cmnuPosTL.Checked})
+                                      Assert.Equal(2, Settings.PopupPosition)
+                                      Using popup As New FPopup
+                                          Dim rct As Rectangle = Screen.GetWorkingArea(Rectangle.Empty)
+                                          Assert.Equal(New Point(rct.Left, rct.Bottom), popup.Location)
+                                      End Using
+                                  End Sub)
     End Sub
 
     <Fact>
     Public Sub ASizeIsCheckedAndTheNextPopupHasItsHeight()
         Fresh()
-        ProgramStart.Run(Sub(frm)
-                             frm.cmnuLargeSize.PerformClick()
-                             Assert.True(frm.cmnuLargeSize.Checked)
-                             Assert.False(frm.cmnuSmallSize.Checked)
-                             Assert.Equal(0, Settings.PopupSize)
-                             Using popup As New FPopup
-                                 Assert.Equal(242, popup.Height)
-                             End Using
-                             frm.cmnuSmallSize.PerformClick()
-                             Assert.False(frm.cmnuLargeSize.Checked)
-                             Assert.Equal(1, Settings.PopupSize)
-                             Using popup As New FPopup
-                                 Assert.Equal(120, popup.Height)
-                             End Using
-                         End Sub)
+        ProgramStart.WithMainForm(Sub(frm)
+                                      frm.cmnuLargeSize.PerformClick()
+                                      Assert.True(frm.cmnuLargeSize.Checked)
+                                      Assert.False(frm.cmnuSmallSize.Checked)
+                                      Assert.Equal(0, Settings.PopupSize)
+                                      Using popup As New FPopup
+                                          Assert.Equal(242, popup.Height)
+                                      End Using
+                                      frm.cmnuSmallSize.PerformClick()
+                                      Assert.False(frm.cmnuLargeSize.Checked)
+                                      Assert.Equal(1, Settings.PopupSize)
+                                      Using popup As New FPopup
+                                          Assert.Equal(120, popup.Height)
+                                      End Using
+                                  End Sub)
     End Sub
 
     <Fact>
     Public Sub OnScreenTimeTakesTenToSixtySeconds()
         Fresh()
-        ProgramStart.Run(Sub(frm)
-                             Answering(Sub() frm.cmnuOSDelay.PerformClick(), Typing("25"))
-                             Assert.Equal(25, Settings.PopupDelay)
-                             Answering(Sub() frm.cmnuOSDelay.PerformClick(), Typing("61"))
-                             Assert.Equal(25, Settings.PopupDelay)
-                             Answering(Sub() frm.cmnuOSDelay.PerformClick(), Pressing("Cancel"))
-                             Assert.Equal(25, Settings.PopupDelay)
-                         End Sub)
+        ProgramStart.WithMainForm(Sub(frm)
+                                      Answering(Sub() frm.cmnuOSDelay.PerformClick(), Typing("25"))
+                                      Assert.Equal(25, Settings.PopupDelay)
+                                      Answering(Sub() frm.cmnuOSDelay.PerformClick(), Typing("61"))
+                                      Assert.Equal(25, Settings.PopupDelay)
+                                      Answering(Sub() frm.cmnuOSDelay.PerformClick(), Pressing("Cancel"))
+                                      Assert.Equal(25, Settings.PopupDelay)
+                                  End Sub)
     End Sub
 
     <Fact>
     Public Sub AudioToggleFlipsTheSettingTextAndIcon()
         Fresh()
-        ProgramStart.Run(Sub(frm)
-                             frm.cmnuAudioToggle.PerformClick()
-                             Assert.True(Settings.AudioOn)
-                             Assert.Equal("&Turn Audio Alert OFF", frm.cmnuAudioToggle.Text)
-                             Assert.NotNull(frm.cmnuAudioToggle.Image)
-                             frm.cmnuAudioToggle.PerformClick()
-                             Assert.False(Settings.AudioOn)
-                             Assert.Equal("&Turn Audio Alert ON", frm.cmnuAudioToggle.Text)
-                             Assert.Null(frm.cmnuAudioToggle.Image)
-                         End Sub)
+        ProgramStart.WithMainForm(Sub(frm)
+                                      frm.cmnuAudioToggle.PerformClick()
+                                      Assert.True(Settings.AudioOn)
+                                      Assert.Equal("&Turn Audio Alert OFF", frm.cmnuAudioToggle.Text)
+                                      Assert.NotNull(frm.cmnuAudioToggle.Image)
+                                      frm.cmnuAudioToggle.PerformClick()
+                                      Assert.False(Settings.AudioOn)
+                                      Assert.Equal("&Turn Audio Alert ON", frm.cmnuAudioToggle.Text)
+                                      Assert.Null(frm.cmnuAudioToggle.Image)
+                                  End Sub)
     End Sub
 
     <Fact>
     Public Sub AlertMagnitudeIsAskedAgainUntilSixToNine()
         Fresh()
-        ProgramStart.Run(Sub(frm)
-                             Assert.Equal(2, Answering(Sub() frm.cmnuAudioMagLevel.PerformClick(), Typing("9.5"), Typing("6.5")))
-                             Assert.Equal(6.5D, Settings.AlertMagnitude)
-                             Assert.Equal("Magnitude 6.5+", frm.cmnuAudioMagLevel.Text)
-                             Answering(Sub() frm.cmnuAudioMagLevel.PerformClick(), Pressing("Cancel"))
-                             Assert.Equal(6.5D, Settings.AlertMagnitude)
-                         End Sub)
+        ProgramStart.WithMainForm(Sub(frm)
+                                      Assert.Equal(2, Answering(Sub() frm.cmnuAudioMagLevel.PerformClick(), Typing("9.5"), Typing("6.5")))
+                                      Assert.Equal(6.5D, Settings.AlertMagnitude)
+                                      Assert.Equal("Magnitude 6.5+", frm.cmnuAudioMagLevel.Text)
+                                      Answering(Sub() frm.cmnuAudioMagLevel.PerformClick(), Pressing("Cancel"))
+                                      Assert.Equal(6.5D, Settings.AlertMagnitude)
+                                  End Sub)
     End Sub
 
     <Fact>
@@ -106,22 +106,22 @@ Public Class MenuTests
     Public Sub PauseStopsTheFileWatchUntilReStart()
         Fresh()
         Settings.PopupDelay = 1
-        ProgramStart.Run(Sub(frm)
-                             frm.cmnuPause.PerformClick()
-                             Assert.False(frm.cmnuPause.Available)
-                             Assert.True(frm.cmnuReStart.Available)
-                             Assert.Equal("DORVENOR Alerts is paused.", frm.trayAlerts.BalloonTipText)
-                             WriteICounts(Now, 0, Quake("6.1"))
-                             Assert.False(WaitFor(Function() OpenPopup() IsNot Nothing, 7), "a popup while paused")
+        ProgramStart.WithMainForm(Sub(frm)
+                                      frm.cmnuPause.PerformClick()
+                                      Assert.False(frm.cmnuPause.Available)
+                                      Assert.True(frm.cmnuReStart.Available)
+                                      Assert.Equal("DORVENOR Alerts is paused.", frm.trayAlerts.BalloonTipText)
+                                      WriteICounts(Now, 0, Quake("6.1"))
+                                      Assert.False(WaitFor(Function() OpenPopup() IsNot Nothing, 7), "a popup while paused")
 
-                             frm.cmnuReStart.PerformClick()
-                             Assert.True(frm.cmnuPause.Available)
-                             Assert.False(frm.cmnuReStart.Available)
-                             Assert.Equal("DORVENOR Alerts is running normally.", frm.trayAlerts.BalloonTipText)
-                             WriteICounts(Now, 0, Quake("6.1"))
-                             Assert.True(WaitFor(Function() OpenPopup() IsNot Nothing, 10), "no popup after Re-Start")
-                             WaitFor(Function() OpenPopup() Is Nothing, 10)
-                         End Sub)
+                                      frm.cmnuReStart.PerformClick()
+                                      Assert.True(frm.cmnuPause.Available)
+                                      Assert.False(frm.cmnuReStart.Available)
+                                      Assert.Equal("DORVENOR Alerts is running normally.", frm.trayAlerts.BalloonTipText)
+                                      WriteICounts(Now, 0, Quake("6.1"))
+                                      Assert.True(WaitFor(Function() OpenPopup() IsNot Nothing, 10), "no popup after Re-Start")
+                                      WaitFor(Function() OpenPopup() Is Nothing, 10)
+                                  End Sub)
     End Sub
 
     <Fact>
@@ -142,11 +142,11 @@ Public Class MenuTests
     Public Sub HelpThatCannotOpenSaysOops()
         Fresh()
         Dim strMessage As String = ""
-        ProgramStart.Run(Sub(frm)
-                             Answering(Sub() frm.cmnuHelp.PerformClick(), Sub(f)
-                                                                              strMessage = MessageText(f)
-                                                                              Pressing("OK")(f)
-                                                         End Sub)
+        ProgramStart.WithMainForm(Sub(frm)
+                                      Answering(Sub() frm.cmnuHelp.PerformClick(), Sub(f)
+                                                                                       strMessage = MessageText(f)
+                                                                                       Pressing("OK")(f)
+                                                                  End Sub)
             Assert.Equal("Oops, sorry something went wrong.", strMessage)
                          End Sub)
     End Sub

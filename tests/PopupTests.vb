@@ -8,19 +8,19 @@ Public Class PopupTests
         Fresh()
         Settings.PopupSize = 0
         Settings.PopupDelay = 1
-        ProgramStart.Run(Sub(frm)
-                             WriteICounts(Now, 0, Quake("7.2"), Quake("6.1"))
-                             Assert.True(WaitFor(Function() OpenPopup() IsNot Nothing, 10), "no popup")
-                             Dim popup As FPopup = OpenPopup()
-                             Assert.Equal(2, popup.dgvData.Rows.Count)
-                             Assert.Equal("Off the coast of Honshu", popup.dgvData.Rows(0).Cells(2).Value)
-                             Assert.Equal("2", popup.sslblNumQuakes.Text)
-                             Assert.Equal("7.200", popup.sslblMagMag.Text)
-                             Assert.Equal(Color.Gainsboro, popup.StatusStrip1.BackColor)
-                             Assert.Equal(242, popup.Height)
-                             Assert.Equal(Screen.GetWorkingArea(Rectangle.Empty).Right, popup.Right)
-                             Assert.True(WaitFor(Function() Not popup.Visible, 10), "the popup stays up")
-                         End Sub)
+        ProgramStart.WithMainForm(Sub(frm)
+                                      WriteICounts(Now, 0, Quake("7.2"), Quake("6.1"))
+                                      Assert.True(WaitFor(Function() OpenPopup() IsNot Nothing, 10), "no popup")
+                                      Dim popup As FPopup = OpenPopup()
+                                      Assert.Equal(2, popup.dgvData.Rows.Count)
+                                      Assert.Equal("Off the coast of Honshu", popup.dgvData.Rows(0).Cells(2).Value)
+                                      Assert.Equal("2", popup.sslblNumQuakes.Text)
+                                      Assert.Equal("7.200", popup.sslblMagMag.Text)
+                                      Assert.Equal(Color.Gainsboro, popup.StatusStrip1.BackColor)
+                                      Assert.Equal(242, popup.Height)
+                                      Assert.Equal(Screen.GetWorkingArea(Rectangle.Empty).Right, popup.Right)
+                                      Assert.True(WaitFor(Function() Not popup.Visible, 10), "the popup stays up")
+                                  End Sub)
     End Sub
 
     <Fact>
@@ -126,23 +126,23 @@ Public Class PopupTests
     <Fact>
     Public Sub LastImportDetailsShowTheWholeFile()
         Fresh()
-        ProgramStart.Run(Sub(frm)
-                             Assert.Null(PopupOf(Sub() frm.cmnuViewLast.PerformClick()))
+        WriteICounts(New Date(2026, 12, 15, 20, 0, 0), 0, Quake("7.2"), Quake("6.1"))
+        ProgramStart.WithMainForm(Sub(frm)
+                                      Dim popup As FPopup = PopupOf(Sub() frm.cmnuViewLast.PerformClick())
+                                      Dim rows = popup.dgvData.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).Value & "|" & r.Cells(1).Value & "|" & r.Cells(2).Value)
+                                      Assert.Equal({"Source|| USGS feed", "Run completed || 2026-12-15 20:00:00", "UTC time|| 20:00:05", "New records|| 2", "Errors|| 0", "<<data starts>>||",
+                                                    "2026-12-15 19:40:11|7.2|Off the coast of Honshu", "2026-12-15 19:40:11|6.1|Off the coast of Honshu", "<<data ends>>||"}, rows)
+                                      Assert.Equal("Last Import Details", popup.DasControlBox1.Caption)
+                                      Assert.Equal("7.200", popup.sslblMagMag.Text)
+                                      Assert.Equal("2", popup.sslblNumQuakes.Text)
+                                      Assert.Equal(420, popup.Height)
+                                      Assert.Equal(FormStartPosition.CenterScreen, popup.StartPosition)
 
-                             WriteICounts(New Date(2026, 12, 15, 20, 0, 0), 0, Quake("7.2"), Quake("6.1"))
-                             Dim popup As FPopup = PopupOf(Sub() frm.cmnuViewLast.PerformClick())
-                             Dim rows = popup.dgvData.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).Value & "|" & r.Cells(1).Value & "|" & r.Cells(2).Value)
-                             Assert.Equal({"Source|| USGS feed", "Run completed || 2026-12-15 20:00:00", "UTC time|| 20:00:05", "New records|| 2", "Errors|| 0", "<<data starts>>||",
-                                           "2026-12-15 19:40:11|7.2|Off the coast of Honshu", "2026-12-15 19:40:11|6.1|Off the coast of Honshu", "<<data ends>>||"}, rows)
-                             Assert.Equal("Last Import Details", popup.DasControlBox1.Caption)
-                             Assert.Equal("7.200", popup.sslblMagMag.Text)
-                             Assert.Equal("2", popup.sslblNumQuakes.Text)
-                             Assert.Equal(420, popup.Height)
-                             Assert.Equal(FormStartPosition.CenterScreen, popup.StartPosition)
-
-                             WriteICounts(Now, 0, Quake("7.2"), "broken row")
-                             Assert.Null(PopupOf(Sub() frm.cmnuViewLast.PerformClick()))
-                         End Sub)
+                                      Fresh()
+                                      Assert.Null(PopupOf(Sub() frm.cmnuViewLast.PerformClick()))
+                                      WriteICounts(Now, 0, Quake("7.2"), "broken row")
+                                      Assert.Null(PopupOf(Sub() frm.cmnuViewLast.PerformClick()))
+                                  End Sub)
     End Sub
 
 End Class
