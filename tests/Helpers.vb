@@ -8,21 +8,16 @@ Imports LordeNo
 Friend Class ProgramStart
     Inherits Global.LordeNo.My.MyApplication
 
-    Friend Shared Function Launch() As FStartup
-        Dim app As New ProgramStart
-        app.OnCreateMainForm()
-        Dim frm As FStartup = CType(app.MainForm, FStartup)
-        frm.Show()
-        Application.DoEvents()
-        Return frm
-    End Function
-
     ''' <summary>
     ''' Starts the main form, hands it to act, and disposes it after.
     ''' </summary>
     Friend Shared Sub WithMainForm(ByVal act As Action(Of FStartup))
-        Dim frm As FStartup = Launch()
+        Dim app As New ProgramStart
+        app.OnCreateMainForm()
+        Dim frm As FStartup = CType(app.MainForm, FStartup)
         Try
+            frm.Show()
+            Application.DoEvents()
             act(frm)
         Finally
             frm.Dispose()
@@ -62,7 +57,7 @@ Friend Module Helpers
             "UTC time: 20:00:05", "New records: " & rows.Length, "Errors: " & errors, "<==>"}
         lines.AddRange(rows)
         lines.Add("<==>")
-        IO.File.WriteAllLines(IO.Path.Combine(Environment.GetEnvironmentVariable("QVS_DATA_FOLDER"), "icounts.txt"), lines)
+        IO.File.WriteAllLines(IO.Path.Combine(MAlertsGeneral.Config().ApplicationDataFolder, "icounts.txt"), lines)
     End Sub
 
     Friend Function Quake(ByVal magnitude As String) As String
@@ -164,7 +159,7 @@ Friend Module Helpers
     ''' Writes a one-second 8 kHz 8-bit WAV whose every sample is the given byte.
     ''' </summary>
     Friend Function Wav(ByVal sample As Byte) As String
-        Dim strPath As String = IO.Path.Combine(Environment.GetEnvironmentVariable("QVS_DATA_FOLDER"), "sound" & sample & ".wav")
+        Dim strPath As String = IO.Path.Combine(MAlertsGeneral.Config().ApplicationDataFolder, "sound" & sample & ".wav")
         Using w As New IO.BinaryWriter(IO.File.Create(strPath))
             w.Write(Text.Encoding.ASCII.GetBytes("RIFF")) : w.Write(36 + 8000) : w.Write(Text.Encoding.ASCII.GetBytes("WAVEfmt "))
             w.Write(16) : w.Write(CShort(1)) : w.Write(CShort(1)) : w.Write(8000) : w.Write(8000) : w.Write(CShort(1)) : w.Write(CShort(8))

@@ -88,8 +88,9 @@ Namespace BRIRENIXControlBoxHeader
 
         Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
             MyBase.OnMouseMove(e)
-            If ButtonAt(e.Location) <> m_intHover Then
-                m_intHover = ButtonAt(e.Location)
+            Dim intButton As Integer = ButtonAt(e.Location)
+            If intButton <> m_intHover Then
+                m_intHover = intButton
                 Invalidate()
             End If
         End Sub
