@@ -81,9 +81,14 @@ Public Class CPopupDisplay
     Private Sub OnTimerTick(ByVal source As Object, ByVal e As ElapsedEventArgs)
         If (Not QVSDataServiceRunning()) Then
             Dim fsa As New FServiceAlert
-            ' Abort stops further checks until RestartServiceCheck.
+            ' No check runs while the alert waits for an answer, so alerts do not stack up.
+            sysTimer.Enabled = False
+            ' Abort stops further checks until RestartServiceCheck. Otherwise checks go on, unless
+            ' the tool was paused meanwhile.
             If (fsa.ShowDialog() = DialogResult.Abort) Then
                 sysTimer.Enabled = False
+            ElseIf (m_wsState = watchState.wsRunning) Then
+                sysTimer.Enabled = True
             End If
             fsa.Dispose()
         End If
@@ -107,8 +112,10 @@ Public Class CPopupDisplay
                      ServiceProcess.ServiceControllerStatus.Running
             End Select
         Catch ex As Exception
-            ' A missing service is recognised only by this message text.
-            If (ex.Message.Contains("QVSDataService was not found")) Then
+            ' A missing service is recognised by this message text, or in any language by Windows
+            ' error 1060 (no such service).
+            If (ex.Message.Contains("QVSDataService was not found")) OrElse _
+               (TypeOf ex.InnerException Is System.ComponentModel.Win32Exception AndAlso CType(ex.InnerException, System.ComponentModel.Win32Exception).NativeErrorCode = 1060) Then
                 bRet = False
             End If
         Finally
@@ -132,11 +139,13 @@ Public Class CPopupDisplay
         Dim dtTestDate As Date
         Dim fLargestQuakeMag As Double = 0.0#
         Dim bGotErrors As Boolean = False
+        Dim dtLastDate As Date = fswLastDate
 
         If My.Computer.FileSystem.FileExists(Config().ApplicationDataFolder & "\icounts.txt") Then
             Dim sr As IO.StreamReader = Nothing
-            sr = New StreamReader(Config().ApplicationDataFolder & "\icounts.txt")
             Try
+                ' Opened inside the Try, so a file still held by its writer counts as a failed read.
+                sr = New StreamReader(Config().ApplicationDataFolder & "\icounts.txt")
                 While Not sr.EndOfStream
                     strLine = sr.ReadLine
                     If (strLine.Contains("@")) Then
@@ -201,9 +210,11 @@ Public Class CPopupDisplay
 
             Catch ex As Exception
                 m_bInErrorState = True
-                ' Rows added before the failure stay unshown.
+                ' Rows added before the failure stay unshown, and the last date seen goes back, so
+                ' these quakes show once the file reads well.
                 bGotNewQuakes = False           ' set this false so we won't show the dialog box.
                 bGotErrors = False
+                fswLastDate = dtLastDate
             Finally
                 If Not sr Is Nothing Then sr.Close()
             End Try
@@ -214,32 +225,38 @@ Public Class CPopupDisplay
                 FP.FullDisplayMode = False
 
                 'now test for settings -- if sounds true, then play the appropriate file
-                If (My.Settings.AudioOn) Then
-                    ' Only the largest magnitude picks the sound. For example, 7.2 with
-                    ' AlertMagnitude 6 plays Mag7Sound, while 5.5 plays nothing. A blank setting
-                    ' falls back to Klaxon-4.wav in the program folder.
-                    If (fLargestQuakeMag >= My.Settings.AlertMagnitude) Then
-                        If (fLargestQuakeMag >= 8) Then
-                            If (My.Settings.Mag8Sound.Trim > "") Then
-                                My.Computer.Audio.Play(My.Settings.Mag8Sound)
-                            Else
-                                My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\Klaxon-4.wav")
-                            End If
-                        ElseIf (fLargestQuakeMag >= 7 And fLargestQuakeMag < 8) Then
-                            If (My.Settings.Mag7Sound.Trim > "") Then
-                                My.Computer.Audio.Play(My.Settings.Mag7Sound)
-                            Else
-                                My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\Klaxon-4.wav")
-                            End If
-                        ElseIf (fLargestQuakeMag >= 6 And fLargestQuakeMag < 7) Then
-                            If (My.Settings.Mag6Sound.Trim > "") Then
-                                My.Computer.Audio.Play(My.Settings.Mag6Sound)
-                            Else
-                                My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\Klaxon-4.wav")
+                ' A sound that cannot be played does not stop the popup.
+                Try
+                    If (My.Settings.AudioOn) Then
+                        ' Only the largest magnitude picks the sound. For example, 7.2 with
+                        ' AlertMagnitude 6 plays Mag7Sound, while 5.5 plays nothing. A blank setting,
+                        ' or a file that is no longer there, falls back to Klaxon-4.wav in the program
+                        ' folder.
+                        If (fLargestQuakeMag >= My.Settings.AlertMagnitude) Then
+                            If (fLargestQuakeMag >= 8) Then
+                                If (My.Settings.Mag8Sound.Trim > "" AndAlso My.Computer.FileSystem.FileExists(My.Settings.Mag8Sound)) Then
+                                    My.Computer.Audio.Play(My.Settings.Mag8Sound)
+                                Else
+                                    My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\Klaxon-4.wav")
+                                End If
+                            ElseIf (fLargestQuakeMag >= 7 And fLargestQuakeMag < 8) Then
+                                If (My.Settings.Mag7Sound.Trim > "" AndAlso My.Computer.FileSystem.FileExists(My.Settings.Mag7Sound)) Then
+                                    My.Computer.Audio.Play(My.Settings.Mag7Sound)
+                                Else
+                                    My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\Klaxon-4.wav")
+                                End If
+                            ElseIf (fLargestQuakeMag >= 6 And fLargestQuakeMag < 7) Then
+                                If (My.Settings.Mag6Sound.Trim > "" AndAlso My.Computer.FileSystem.FileExists(My.Settings.Mag6Sound)) Then
+                                    My.Computer.Audio.Play(My.Settings.Mag6Sound)
+                                Else
+                                    My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\Klaxon-4.wav")
+                                End If
                             End If
                         End If
                     End If
-                End If
+                Catch ex As Exception
+                    m_bInErrorState = True
+                End Try
 
                 ' For example, 7.2 shows as "7.200".
                 FP.sslblMagMag.Text = fLargestQuakeMag.ToString("0.000")
@@ -250,6 +267,7 @@ Public Class CPopupDisplay
                 End If
             End If
         End If
+        FP.Dispose()
     End Sub
 
     Public Sub New()

@@ -88,10 +88,10 @@ Public Class FPopup
                         ' pixels per tick upward.
                         m_intPerHitMove = (Me.Top - m_intFinalTop) \ 10 'Will need to move up the screen
                     Case Else
-                        ' For top positions Top starts negative, so this result is negative and
-                        ' subtracting it moves the form down. With Top at -242 and a final top of
-                        ' 0, this gives -24.
-                        m_intPerHitMove = (Me.Top + m_intFinalTop) \ 10 'Will only move down the screen by 1 unit equiv to 10% of distance
+                        ' For top positions Top starts one form height above the final top, so this
+                        ' result is negative and subtracting it moves the form down. With Top at
+                        ' -242 and a final top of 0, this gives -24.
+                        m_intPerHitMove = (Me.Top - m_intFinalTop) \ 10 'Will only move down the screen by 1 unit equiv to 10% of distance
                 End Select
 
 
@@ -192,15 +192,20 @@ Public Class FPopup
         Dim strFile As String
 
         strPath = MAlertsGeneral.Config.ApplicationDataFolder & "\icounts.txt"
-        ' The timestamp is down to the second, so each save gets its own file. Overwrite only
-        ' matters for two saves within one second.
-        strFile = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\icounts" & Now().ToString("yyyyMMdd_HHmmss") & ".txt"
-
-        'Copy the file
-        My.Computer.FileSystem.CopyFile(strPath, strFile, True)
         ' The flag holds off the timed fade-out while the message box is up.
         m_bDialogOpen = True
-        MessageBox.Show("The details were copied to " & strFile, "QVS Alerts", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Try
+            ' The timestamp is down to the second, so each save gets its own file. Overwrite only
+            ' matters for two saves within one second.
+            strFile = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\icounts" & Now().ToString("yyyyMMdd_HHmmss") & ".txt"
+
+            'Copy the file
+            My.Computer.FileSystem.CopyFile(strPath, strFile, True)
+            MessageBox.Show("The details were copied to " & strFile, "QVS Alerts", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            ' For example icounts.txt is not there yet, or My Documents cannot be written.
+            MessageBox.Show("The details could not be copied. " & ex.Message, "QVS Alerts", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
         m_bDialogOpen = False
 
     End Sub
@@ -288,7 +293,7 @@ Public Class FPopup
                     'desktop bottom
                 Case 1
                     pnt.Y = rct.Bottom
-                    pnt.X = ((rct.Right - rct.Left) \ 2) - (Me.Width \ 2)
+                    pnt.X = rct.Left + ((rct.Right - rct.Left) \ 2) - (Me.Width \ 2)
                     m_intFinalTop = rct.Bottom - Me.Height
 
                     'desktop bottom left
@@ -308,7 +313,7 @@ Public Class FPopup
                     'desktop top
                 Case 4
                     pnt.Y = rct.Top - Me.Height
-                    pnt.X = ((rct.Right - rct.Left) \ 2) - (Me.Width \ 2)
+                    pnt.X = rct.Left + ((rct.Right - rct.Left) \ 2) - (Me.Width \ 2)
                     m_intFinalTop = rct.Top
 
                     'desktop top left

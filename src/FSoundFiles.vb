@@ -39,6 +39,8 @@ Public Class FSoundFiles
                 .CheckFileExists = True
                 ' This extension is only appended when the typed name has none.
                 .DefaultExt = "WAV"
+                ' Only wave files can be played as alert sounds.
+                .Filter = "Wave files (*.wav)|*.wav"
                 .FileName = ""
                 .Multiselect = False
                 .RestoreDirectory = True
@@ -70,21 +72,30 @@ Public Class FSoundFiles
 
     ''' <summary>
     ''' Each test button is enabled only while its stored path is non-empty, so Play is never handed
-    ''' an empty path here.
+    ''' an empty path here. A stored file that was moved or deleted, or is not wave data, is reported
+    ''' instead of played.
     ''' </summary>
     Private Sub cmdTest6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTest6.Click, cmdTest7.Click, cmdTest8.Click
         Dim SenderButton As Button
+        Dim strSound As String = ""
         SenderButton = Nothing
         SenderButton = TryCast(sender, Button)
         If SenderButton IsNot Nothing Then
             Select Case SenderButton.Name
                 Case "cmdTest6"
-                    My.Computer.Audio.Play(My.Settings.Mag6Sound)
+                    strSound = My.Settings.Mag6Sound
                 Case "cmdTest7"
-                    My.Computer.Audio.Play(My.Settings.Mag7Sound)
+                    strSound = My.Settings.Mag7Sound
                 Case "cmdTest8"
-                    My.Computer.Audio.Play(My.Settings.Mag8Sound)
+                    strSound = My.Settings.Mag8Sound
             End Select
+            Try
+                ' Checked here because some players open the file later, on a thread of their own.
+                If Not My.Computer.FileSystem.FileExists(strSound) Then Throw New IO.FileNotFoundException("The file " & strSound & " is not there.")
+                My.Computer.Audio.Play(strSound)
+            Catch ex As Exception
+                MessageBox.Show("This sound could not be played. " & ex.Message, "QVS Alerts Tool", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            End Try
         End If
     End Sub
 

@@ -141,9 +141,9 @@ Public Class FStartup
         If My.Computer.FileSystem.FileExists(Config.ApplicationDataFolder & "\icounts.txt") Then
 
 
-            fileReader = New StreamReader(Config.ApplicationDataFolder & "\icounts.txt")
             Try
-
+                ' Opened inside the Try, so a file still held by its writer shows nothing.
+                fileReader = New StreamReader(Config.ApplicationDataFolder & "\icounts.txt")
 
                 ' Branch order matters: "@", "UTC" and "New records" lines are matched before the
                 ' data section is checked, so they are handled the same way inside or outside the

@@ -110,6 +110,18 @@ Friend Module Helpers
         Return popup
     End Function
 
+    ''' <summary>
+    ''' Runs act, answers the message box that it shows with OK, and returns the message.
+    ''' </summary>
+    Friend Function MessageOf(ByVal act As Action) As String
+        Dim strMessage As String = Nothing
+        Answering(act, Sub(f)
+                           strMessage = MessageText(f)
+                           Pressing("OK")(f)
+                       End Sub)
+        Return strMessage
+    End Function
+
     Friend Function Pressing(ByVal buttonText As String) As Action(Of Form)
         Return Sub(frm) frm.Controls.OfType(Of Button)().First(Function(b) b.Text = buttonText).PerformClick()
     End Function
@@ -132,6 +144,21 @@ Friend Module Helpers
                    frm.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
                    Pressing("Open")(frm)
                End Sub
+    End Function
+
+    ''' <summary>
+    ''' The names that a file dialog lists in its file view.
+    ''' </summary>
+    Friend Function FilesListed(ByVal frm As Control) As String()
+        Dim view As ListView = Nothing
+        Dim find As Action(Of Control) = Sub(c)
+                                             If TypeOf c Is ListView Then view = CType(c, ListView)
+                                             For Each child As Control In c.Controls
+                                                 find(child)
+                                             Next
+                                         End Sub
+        find(frm)
+        Return view.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
     End Function
 
     ''' <summary>

@@ -84,7 +84,16 @@ Public Class MenuTests
         Dim strSeven As String = Wav(&H77)
         Using frm As New FSoundFiles
             frm.Show()
-            Answering(Sub() frm.cmdMag7.PerformClick(), Choosing(strSeven))
+            IO.File.WriteAllText(IO.Path.Combine(IO.Path.GetDirectoryName(strSeven), "notes.txt"), "not a sound")
+            Dim listed As String() = Nothing
+            Answering(Sub() frm.cmdMag7.PerformClick(), Sub(f)
+                                                            Choosing(IO.Path.GetDirectoryName(strSeven))(f)
+                                                            WaitFor(Function() FilesListed(f).Length > 0, 5)
+                                                            listed = FilesListed(f)
+                                                            Choosing(strSeven)(f)
+                                                        End Sub)
+            Assert.Contains("sound119.wav", listed)
+            Assert.DoesNotContain("notes.txt", listed)
             Assert.Equal(strSeven, Settings.Mag7Sound)
             Assert.True(frm.cmdTest7.Enabled)
             Assert.EndsWith("sound119.wav", frm.ToolTip1.GetToolTip(frm.cmdTest7))
@@ -94,6 +103,8 @@ Public Class MenuTests
             Hush()
             frm.cmdTestBuilt.PerformClick()
             Assert.Equal(CType(&H80, Byte?), Played())
+            IO.File.Move(strSeven, strSeven & ".moved")
+            Assert.StartsWith("This sound could not be played.", MessageOf(Sub() frm.cmdTest7.PerformClick()))
 
             Settings.Mag6Sound = strSeven
             Answering(Sub() frm.cmdReset.PerformClick(), Pressing("OK"))
@@ -141,14 +152,7 @@ Public Class MenuTests
     <Fact>
     Public Sub HelpThatCannotOpenSaysOops()
         Fresh()
-        Dim strMessage As String = ""
-        ProgramStart.WithMainForm(Sub(frm)
-                                      Answering(Sub() frm.cmnuHelp.PerformClick(), Sub(f)
-                                                                                       strMessage = MessageText(f)
-                                                                                       Pressing("OK")(f)
-                                                                  End Sub)
-            Assert.Equal("Oops, sorry something went wrong.", strMessage)
-                         End Sub)
+        ProgramStart.WithMainForm(Sub(frm) Assert.Equal("Oops, sorry something went wrong.", MessageOf(Sub() frm.cmnuHelp.PerformClick())))
     End Sub
 
 End Class

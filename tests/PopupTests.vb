@@ -61,6 +61,13 @@ Public Class PopupTests
         WriteICounts(Now, 0, Quake("8.1"))
         PopupOf(Sub() ReadICounts(display))
         Assert.Equal(CType(&H80, Byte?), Played())
+
+        ' A chosen file that was moved since also gets the klaxon, and the popup still shows.
+        Settings.Mag7Sound = Settings.Mag7Sound & ".moved"
+        Hush()
+        WriteICounts(Now.AddMinutes(1), 0, Quake("7.2"))
+        Assert.NotNull(PopupOf(Sub() ReadICounts(display)))
+        Assert.Equal(CType(&H80, Byte?), Played())
     End Sub
 
     <Fact>
@@ -80,18 +87,17 @@ Public Class PopupTests
         Dim strFolder As String = Fresh()
         WriteICounts(Now, 0, Quake("7.2"))
         Dim popup As New FPopup
-        Dim strMessage As String = ""
         popup.Show()
         Try
-            Answering(Sub() popup.sslblbtnSave.PerformClick(), Sub(f)
-                                                                   strMessage = MessageText(f)
-                                                                   Pressing("OK")(f)
-                                                               End Sub)
+            Dim strMessage As String = MessageOf(Sub() popup.sslblbtnSave.PerformClick())
             Dim strCopy As String = strMessage.Substring(strMessage.IndexOf("icounts"))
             Assert.Matches("^icounts\d{8}_\d{6}\.txt$", strCopy)
             Dim strCopyPath As String = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.MyDocuments, strCopy)
             Assert.Equal(IO.File.ReadAllText(IO.Path.Combine(strFolder, "icounts.txt")), IO.File.ReadAllText(strCopyPath))
             IO.File.Delete(strCopyPath)
+
+            IO.File.Delete(IO.Path.Combine(strFolder, "icounts.txt"))
+            Assert.StartsWith("The details could not be copied.", MessageOf(Sub() popup.sslblbtnSave.PerformClick()))
         Finally
             popup.Dispose()
         End Try
