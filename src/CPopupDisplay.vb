@@ -234,19 +234,19 @@ Public Class CPopupDisplay
                         ' folder.
                         If (fLargestQuakeMag >= My.Settings.AlertMagnitude) Then
                             If (fLargestQuakeMag >= 8) Then
-                                If (My.Settings.Mag8Sound.Trim > "" AndAlso My.Computer.FileSystem.FileExists(My.Settings.Mag8Sound)) Then
+                                If (My.Computer.FileSystem.FileExists(My.Settings.Mag8Sound)) Then
                                     My.Computer.Audio.Play(My.Settings.Mag8Sound)
                                 Else
                                     My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\Klaxon-4.wav")
                                 End If
                             ElseIf (fLargestQuakeMag >= 7 And fLargestQuakeMag < 8) Then
-                                If (My.Settings.Mag7Sound.Trim > "" AndAlso My.Computer.FileSystem.FileExists(My.Settings.Mag7Sound)) Then
+                                If (My.Computer.FileSystem.FileExists(My.Settings.Mag7Sound)) Then
                                     My.Computer.Audio.Play(My.Settings.Mag7Sound)
                                 Else
                                     My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\Klaxon-4.wav")
                                 End If
                             ElseIf (fLargestQuakeMag >= 6 And fLargestQuakeMag < 7) Then
-                                If (My.Settings.Mag6Sound.Trim > "" AndAlso My.Computer.FileSystem.FileExists(My.Settings.Mag6Sound)) Then
+                                If (My.Computer.FileSystem.FileExists(My.Settings.Mag6Sound)) Then
                                     My.Computer.Audio.Play(My.Settings.Mag6Sound)
                                 Else
                                     My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\Klaxon-4.wav")

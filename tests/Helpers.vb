@@ -116,7 +116,8 @@ Friend Module Helpers
     Friend Function MessageOf(ByVal act As Action) As String
         Dim strMessage As String = Nothing
         Answering(act, Sub(f)
-                           strMessage = MessageText(f)
+                           ' Mono's message box form holds its text in msgbox_text.
+                           strMessage = CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                            Pressing("OK")(f)
                        End Sub)
         Return strMessage
@@ -159,13 +160,6 @@ Friend Module Helpers
                                          End Sub
         find(frm)
         Return view.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
-    End Function
-
-    ''' <summary>
-    ''' The text of a message box; Mono's message box form holds it in msgbox_text.
-    ''' </summary>
-    Friend Function MessageText(ByVal frm As Form) As String
-        Return CStr(frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
     End Function
 
     Friend Function WaitFor(ByVal condition As Func(Of Boolean), ByVal seconds As Double) As Boolean

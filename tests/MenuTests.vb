@@ -80,14 +80,14 @@ Public Class MenuTests
 
     <Fact>
     Public Sub SoundFilesAreChosenTestedAndReset()
-        Fresh()
+        Dim strFolder As String = Fresh()
         Dim strSeven As String = Wav(&H77)
         Using frm As New FSoundFiles
             frm.Show()
-            IO.File.WriteAllText(IO.Path.Combine(IO.Path.GetDirectoryName(strSeven), "notes.txt"), "not a sound")
+            IO.File.WriteAllText(IO.Path.Combine(strFolder, "notes.txt"), "not a sound")
             Dim listed As String() = Nothing
             Answering(Sub() frm.cmdMag7.PerformClick(), Sub(f)
-                                                            Choosing(IO.Path.GetDirectoryName(strSeven))(f)
+                                                            Choosing(strFolder)(f)
                                                             WaitFor(Function() FilesListed(f).Length > 0, 5)
                                                             listed = FilesListed(f)
                                                             Choosing(strSeven)(f)
