@@ -107,7 +107,7 @@ Public Class FPopup
 
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrLoad.Tick
+    Private Sub tmrLoad_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrLoad.Tick
 
         'Sort out the movement and opaity changes based on the current position etc
 
@@ -210,7 +210,7 @@ Public Class FPopup
 
     End Sub
 
-    Private Sub sslblbtnGoToQVS_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles sslblbtnGoToQVS.Click
+    Private Sub sslblbtnGoToQVS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles sslblbtnGoToQVS.Click
 
         'Create procedures that open the QVSData app
         Dim blnGo As Boolean = True

@@ -1,6 +1,6 @@
 Public Class FSoundFiles
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTestBuilt.Click
+    Private Sub cmdTestBuilt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTestBuilt.Click
         ' The built-in klaxon is read from the executable's folder at play time, not from embedded
         ' resources.
         My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\Klaxon-4.wav")

@@ -67,7 +67,7 @@ Public Class FStartup
         Me.Hide()
     End Sub
 
-    Private Sub trayAlerts_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles trayAlerts.MouseDown
+    Private Sub trayAlerts_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles trayAlerts.MouseDown
         ' Only the left button shows the balloon. The right button is left to open the tray menu.
         If e.Button = Windows.Forms.MouseButtons.Left Then
             trayAlerts.ShowBalloonTip(500)
