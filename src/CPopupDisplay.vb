@@ -193,8 +193,8 @@ Public Class CPopupDisplay
                             oneline = strLine.Split("|")
                             ' A line with fewer than six "|" fields throws, and no dialog is
                             ' shown.
-                            Dim temp As String() = {oneline(0), oneline(1), oneline(2), oneline(3), oneline(4), oneline(5)}
-                            FP.dgvData.Rows.Add(temp)
+                            Dim dataRow As String() = {oneline(0), oneline(1), oneline(2), oneline(3), oneline(4), oneline(5)}
+                            FP.dgvData.Rows.Add(dataRow)
 
                             ' Field 1 is the magnitude. The largest starts at 0, so only positive
                             ' magnitudes raise it.

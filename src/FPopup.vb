@@ -16,7 +16,7 @@ Public Class FPopup
     Private m_intCount As Integer = 30
     Private m_bClosing As Boolean = False
     Private m_intFinalTop As Integer = 0 'This moves so it shows at last the full form
-    Private m_bCurrentTop As Integer = 0 'The current position
+    Private m_intCurrentTop As Integer = 0 'The current position
     Private m_intPerHitMove As Integer = 0 'The amount to move per move event
     Private m_bErrors As Boolean = False
     Private m_bFullDisplay As Boolean = False
@@ -79,7 +79,7 @@ Public Class FPopup
             Try
                 Me.Opacity = 0.1 'This is part of the popup technique - it disappears from view by using transparency and location
                 ' StartPosition is Manual, so Top here is the off-screen position set in New.
-                m_bCurrentTop = Me.Top
+                m_intCurrentTop = Me.Top
 
                 Select Case My.Settings.PopupPosition
                     Case 0, 1, 2

@@ -134,7 +134,7 @@ Public Class FStartup
         Dim bDone As Boolean = True
         Dim bDataStarts As Boolean = False
         Dim maxmag As Double = 0.0
-        Dim strDateTime As Date
+        Dim dtDateTime As Date
 
 
         ' If the file is missing, nothing is shown and no message is given.
@@ -157,7 +157,7 @@ Public Class FStartup
 
                         ' show time
                         If m.Length > 1 Then
-                            strDateTime = m(1)
+                            dtDateTime = m(1)
                         End If
 
 

@@ -68,7 +68,7 @@ Module MAlertsGeneral
     Friend Function NameFromPathAndFilename(ByVal PathAndFileName As String, ByVal ExtractPath As Boolean) As String
 
         Dim NamePos As Integer = 0
-        Dim ProjectName As String = ""
+        Dim PathOrName As String = ""
 
         ' InStrRev is 1-based, so NamePos is the 1-based index of the last backslash. For
         ' "C:\a\b.txt" it is 5, giving the path "C:\a" or the name "b.txt". With no backslash, the
@@ -76,15 +76,15 @@ Module MAlertsGeneral
         NamePos = InStrRev(PathAndFileName, "\")
         If NamePos > 0 Then
             If ExtractPath Then
-                ProjectName = PathAndFileName.Substring(0, NamePos - 1)
+                PathOrName = PathAndFileName.Substring(0, NamePos - 1)
             Else
-                ProjectName = PathAndFileName.Substring(NamePos)
+                PathOrName = PathAndFileName.Substring(NamePos)
             End If
         Else
-            ProjectName = PathAndFileName
+            PathOrName = PathAndFileName
         End If
 
-        Return ProjectName
+        Return PathOrName
     End Function
 
 
