@@ -82,7 +82,7 @@ Public Class FPopup
                 m_intCurrentTop = Me.Top
 
                 Select Case My.Settings.PopupPosition
-                    Case 0, 1, 2
+                    Case PopupPositions.BR, PopupPositions.BM, PopupPositions.BL
                         ' For bottom positions the form starts at the working-area bottom. With a
                         ' bottom of 1040 and a height of 242, this is (1040 - 798) \ 10 = 24
                         ' pixels per tick upward.
@@ -283,7 +283,7 @@ Public Class FPopup
             Select Case My.Settings.PopupPosition
 
                     'desktop bottom right
-                Case 0
+                Case PopupPositions.BR
                     ' Bottom positions start just below the working area. The final top leaves the
                     ' whole form visible above the bottom edge.
                     pnt.Y = (rct.Bottom)
@@ -291,19 +291,19 @@ Public Class FPopup
                     m_intFinalTop = rct.Bottom - Me.Height
 
                     'desktop bottom
-                Case 1
+                Case PopupPositions.BM
                     pnt.Y = rct.Bottom
                     pnt.X = rct.Left + ((rct.Right - rct.Left) \ 2) - (Me.Width \ 2)
                     m_intFinalTop = rct.Bottom - Me.Height
 
                     'desktop bottom left
-                Case 2
+                Case PopupPositions.BL
                     pnt.Y = rct.Bottom
                     pnt.X = rct.Left
                     m_intFinalTop = rct.Bottom - Me.Height
 
                     'desktop top right
-                Case 3
+                Case PopupPositions.TR
                     ' Top positions start one form height above the working area and end flush
                     ' with its top.
                     pnt.Y = rct.Top - Me.Height
@@ -311,13 +311,13 @@ Public Class FPopup
                     m_intFinalTop = rct.Top
 
                     'desktop top
-                Case 4
+                Case PopupPositions.TM
                     pnt.Y = rct.Top - Me.Height
                     pnt.X = rct.Left + ((rct.Right - rct.Left) \ 2) - (Me.Width \ 2)
                     m_intFinalTop = rct.Top
 
                     'desktop top left
-                Case 5
+                Case PopupPositions.TL
                     pnt.Y = rct.Top - Me.Height
                     pnt.X = rct.Left
                     m_intFinalTop = rct.Top
