@@ -30,7 +30,6 @@ Public Class FSoundFiles
 
         Dim OpenMagSnd As New OpenFileDialog
         Dim SenderButton As Button
-        SenderButton = Nothing
         SenderButton = TryCast(sender, Button)
 
         If SenderButton IsNot Nothing Then
@@ -78,7 +77,6 @@ Public Class FSoundFiles
     Private Sub cmdTest6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTest6.Click, cmdTest7.Click, cmdTest8.Click
         Dim SenderButton As Button
         Dim strSound As String = ""
-        SenderButton = Nothing
         SenderButton = TryCast(sender, Button)
         If SenderButton IsNot Nothing Then
             Select Case SenderButton.Name
